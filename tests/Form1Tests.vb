@@ -115,6 +115,26 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub WrongPasswordFailsAndRightPasswordThenSucceedsOnSameTarget()
+        Dim encrypted = Path.GetTempFileName(), decrypted = Path.GetTempFileName()
+        Run(form.btnEncrypt, original, encrypted, "richtig")
+        Assert.Equal({"Fehler: Falsches Passwort"}, Run(form.btnDecrypt, encrypted, decrypted, "falsch"))
+        Assert.Equal({"Datei entschlüsselt: Datei entschlüsselt!"}, Run(form.btnDecrypt, encrypted, decrypted, "richtig"))
+        Assert.Equal(File.ReadAllBytes(original), File.ReadAllBytes(decrypted))
+    End Sub
+
+    <Fact>
+    Public Sub EncryptAndDecryptReplaceLongerTargets()
+        Dim encrypted = Path.GetTempFileName(), decrypted = Path.GetTempFileName(), kurz = Path.GetTempFileName()
+        File.WriteAllText(kurz, "kurz")
+        Run(form.btnEncrypt, original, encrypted, "pw")
+        File.Copy(original, decrypted, True)
+        Run(form.btnEncrypt, kurz, encrypted, "pw")
+        Run(form.btnDecrypt, encrypted, decrypted, "pw")
+        Assert.Equal("kurz", File.ReadAllText(decrypted))
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsVersion()
         Dim about = Assert.Single(Shown(form.btnAbout))
         Assert.EndsWith("Crypt" & vbCrLf & vbCrLf & "Version 1.0" & vbCrLf & vbCrLf & "Copyright © by Max Mustermann", about)

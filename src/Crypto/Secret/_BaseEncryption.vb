@@ -11,7 +11,7 @@ Public MustInherit Class _BaseEncryption
 
     Protected Sub PerformEncryption(ByVal encryptor As ICryptoTransform, ByVal inputFilePath As String, ByVal outputFilePath As String)
         Dim fsIn As New FileStream(inputFilePath, FileMode.Open, FileAccess.Read)
-        Dim fsOut As New FileStream(outputFilePath, FileMode.OpenOrCreate, FileAccess.Write)
+        Dim fsOut As New FileStream(outputFilePath, FileMode.Create, FileAccess.Write)
         Dim csEncrypt As New CryptoStream(fsOut, encryptor, CryptoStreamMode.Write)
         Dim buffer(1023) As Byte
         Dim bytesRead As Integer = 0
@@ -33,12 +33,13 @@ Public MustInherit Class _BaseEncryption
 
     Protected Sub PerformDecryption(ByVal decryptor As ICryptoTransform, ByVal inputFilePath As String, ByVal outputFilePath As String)
         Dim fsIn As New FileStream(inputFilePath, FileMode.Open, FileAccess.Read)
-        Dim fsOut As New FileStream(outputFilePath, FileMode.OpenOrCreate, FileAccess.Write)
+        Dim fsOut As New FileStream(outputFilePath, FileMode.Create, FileAccess.Write)
         Dim csDecrypt As New CryptoStream(fsOut, decryptor, CryptoStreamMode.Write)
         Dim buffer(1023) As Byte
         Dim bytesRead As Integer = 0
 
         Dim i As Long = 0
+        FalschesPasswort = False
         Try
             While i < fsIn.Length
                 bytesRead = fsIn.Read(buffer, 0, 1024)
@@ -52,6 +53,8 @@ Public MustInherit Class _BaseEncryption
             fsOut.Close()
             fsOut.Dispose()
         Catch ex As Exception
+            fsIn.Close()
+            fsOut.Close()
             FalschesPasswort = True
             MessageBox.Show("Falsches Passwort", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

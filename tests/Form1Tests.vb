@@ -114,8 +114,14 @@ Public Class Form1Tests
         Assert.Equal(File.ReadAllBytes(original), File.ReadAllBytes(decrypted))
     End Sub
 
-    <Fact>
-    Public Sub WrongPasswordFailsAndRightPasswordThenSucceedsOnSameTarget()
+    <Theory>
+    <InlineData("rbAes")>
+    <InlineData("rbDes")>
+    <InlineData("rbRc2")>
+    <InlineData("rbRijndael")>
+    <InlineData("rbTripleDes")>
+    Public Sub WrongPasswordFailsAndRightPasswordThenSucceedsOnSameTarget(ByVal algorithm As String)
+        CType(form.grpAlgorithm.Controls(algorithm), RadioButton).Checked = True
         Dim encrypted = Path.GetTempFileName(), decrypted = Path.GetTempFileName()
         Run(form.btnEncrypt, original, encrypted, "richtig")
         Assert.Equal({"Fehler: Falsches Passwort"}, Run(form.btnDecrypt, encrypted, decrypted, "falsch"))

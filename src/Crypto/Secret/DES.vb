@@ -98,6 +98,12 @@ Namespace Crypto.Secret
       keys(5) = &HAB
       keys(6) = &HCD
       keys(7) = &HEF
+
+      '...wenn der Benutzer etwas eingibt: die ersten 8 Byte des md5-Hashs.
+      If Not Passwort = vbNullString Then
+        Dim md As New MD5CryptoServiceProvider
+        Array.Copy(md.ComputeHash(System.Text.Encoding.UTF8.GetBytes(Passwort)), keys, 8)
+      End If
       Return keys
     End Function
 

@@ -99,12 +99,10 @@ Public Class Form1Tests
         Assert.Equal("http://de.wikipedia.org/wiki/Rijndael_encryption_algorithm", form.lblWikiLink.Text)
     End Sub
 
+    Public Shared ReadOnly Algorithms As New TheoryData(Of String) From {"rbAes", "rbDes", "rbRc2", "rbRijndael", "rbTripleDes"}
+
     <Theory>
-    <InlineData("rbAes")>
-    <InlineData("rbDes")>
-    <InlineData("rbRc2")>
-    <InlineData("rbRijndael")>
-    <InlineData("rbTripleDes")>
+    <MemberData(NameOf(Algorithms))>
     Public Sub EncryptThenDecryptGivesOriginalBack(ByVal algorithm As String)
         CType(form.grpAlgorithm.Controls(algorithm), RadioButton).Checked = True
         Dim encrypted = Path.GetTempFileName(), decrypted = Path.GetTempFileName()
@@ -115,11 +113,7 @@ Public Class Form1Tests
     End Sub
 
     <Theory>
-    <InlineData("rbAes")>
-    <InlineData("rbDes")>
-    <InlineData("rbRc2")>
-    <InlineData("rbRijndael")>
-    <InlineData("rbTripleDes")>
+    <MemberData(NameOf(Algorithms))>
     Public Sub WrongPasswordFailsAndRightPasswordThenSucceedsOnSameTarget(ByVal algorithm As String)
         CType(form.grpAlgorithm.Controls(algorithm), RadioButton).Checked = True
         Dim encrypted = Path.GetTempFileName(), decrypted = Path.GetTempFileName()

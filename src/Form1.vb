@@ -12,15 +12,15 @@ Public Class Form1
   End Enum
 
   Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-    btnEncrypt.Image =ImageList1.Images(Images.Encrypted)
-    btnDecrypt.Image =ImageList1.Images(Images.Decrypted)
-    btnOpenInput.Image =ImageList1.Images(Images.Folder_Open)
-    btnOpenOutput.Image =ImageList1.Images(Images.Folder_Open)
+    btnEncrypt.Image = ImageList1.Images(Images.Encrypted)
+    btnDecrypt.Image = ImageList1.Images(Images.Decrypted)
+    btnOpenInput.Image = ImageList1.Images(Images.Folder_Open)
+    btnOpenOutput.Image = ImageList1.Images(Images.Folder_Open)
   End Sub
 
   Private Sub Open(ByVal sender As Object, ByVal e As EventArgs) Handles btnOpenInput.Click
-    Dim inner = DirectCast(sender, Button)
-    Dim txtBox As TextBox = DirectCast(inner.Parent.Controls(inner.Tag.ToString), TextBox)
+    Dim btn As Button = DirectCast(sender, Button)
+    Dim txtBox As TextBox = DirectCast(btn.Parent.Controls(btn.Tag.ToString), TextBox)
     Dim fd As New OpenFileDialog()
     With fd
       .CheckFileExists = True
@@ -30,7 +30,7 @@ Public Class Form1
       .Title = "Quelldatei auswählen"
       .Filter = "Alle Dateien (*.*)|*.*"
       .ShowDialog()
-      If (.FileName.Trim <>"") Then
+      If (.FileName.Trim <> "") Then
         txtBox.Text = .FileName
       End If
     End With
@@ -38,8 +38,8 @@ Public Class Form1
   End Sub
 
   Private Sub Save(ByVal sender As Object, ByVal e As EventArgs) Handles btnOpenOutput.Click
-    Dim inner As Button = DirectCast(sender, Button)
-    Dim txtBox As TextBox = DirectCast(inner.Parent.Controls(inner.Tag.ToString), TextBox)
+    Dim btn As Button = DirectCast(sender, Button)
+    Dim txtBox As TextBox = DirectCast(btn.Parent.Controls(btn.Tag.ToString), TextBox)
     Dim fd As New SaveFileDialog()
     With fd
       .AddExtension = True
@@ -51,7 +51,7 @@ Public Class Form1
         .Filter = StrConv(.DefaultExt, VbStrConv.ProperCase) & _
         " Dateien (*." & .DefaultExt & ")|*." & .DefaultExt & "|Alle Dateien (*.*)|*.*"
       Else
-        .Filter &="Alle Dateien (*.*)|*.*"
+        .Filter &= "Alle Dateien (*.*)|*.*"
       End If
       .OverwritePrompt = True
       .RestoreDirectory = True
@@ -84,8 +84,7 @@ Public Class Form1
   End Sub
 
   Private Sub RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAes.CheckedChanged, rbDes.CheckedChanged, rbRc2.CheckedChanged, rbRijndael.CheckedChanged, rbTripleDes.CheckedChanged
-    Dim encryptor =GetEncryptor()
-    tbSecretEncryptorDesc.Text = encryptor.Description
+    tbSecretEncryptorDesc.Text = GetEncryptor().Description
   End Sub
 
   Private Sub EncryptDecrypt(ByVal clickedButton As Button)
@@ -115,14 +114,14 @@ Public Class Form1
         wiki = "http://de.wikipedia.org/wiki/Rijndael_encryption_algorithm"
       Case rbTripleDes.Checked
         encryptor = Secret.TripleDes.Create
-        wiki="http://de.wikipedia.org/wiki/Triple_DES"
+        wiki = "http://de.wikipedia.org/wiki/Triple_DES"
     End Select
     lblWikiLink.Text = wiki
     Return encryptor
   End Function
 
   Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
-    Dim about ="Crypt" & vbCrLf & vbCrLf & "Version 1.0" & vbCrLf & vbCrLf & "Copyright © by Max Mustermann"
+    Dim about = "Crypt" & vbCrLf & vbCrLf & "Version 1.0" & vbCrLf & vbCrLf & "Copyright © by Max Mustermann"
     MsgBox(about, MsgBoxStyle.Information, Me.AcceptButton)
   End Sub
 End Class

@@ -22,7 +22,7 @@ Public Class AES
     Public Overrides Sub Encrypt(ByVal inputFilePath As String, ByVal outputFilePath As String)
         Dim key As Byte() = GetKey()
         Dim IV As Byte() = GetIV()
-        Dim encryptor As ICryptoTransform = mAes.CreateEncryptor(GetKey(), GetIV())
+        Dim encryptor As ICryptoTransform = mAes.CreateEncryptor(key, IV)
         PerformEncryption(encryptor, inputFilePath, outputFilePath)
     End Sub
 
@@ -45,38 +45,38 @@ Public Class AES
 
     Private Function GetKey() As Byte()
         Dim Key(31) As Byte
-        Key(0) = CByte(0)
-        Key(1) = CByte(0)
-        Key(2) = CByte(0)
-        Key(3) = CByte(0)
-        Key(4) = CByte(0)
-        Key(5) = CByte(0)
-        Key(6) = CByte(0)
-        Key(7) = CByte(0)
-        Key(8) = CByte(0)
-        Key(9) = CByte(0)
-        Key(10) = CByte(0)
-        Key(11) = CByte(0)
-        Key(12) = CByte(0)
-        Key(13) = CByte(0)
-        Key(14) = CByte(0)
-        Key(15) = CByte(0)
-        Key(16) = CByte(0)
-        Key(17) = CByte(0)
-        Key(18) = CByte(0)
-        Key(19) = CByte(0)
-        Key(20) = CByte(0)
-        Key(21) = CByte(0)
-        Key(22) = CByte(0)
-        Key(23) = CByte(0)
-        Key(24) = CByte(0)
-        Key(25) = CByte(0)
-        Key(26) = CByte(0)
-        Key(27) = CByte(0)
-        Key(28) = CByte(0)
-        Key(29) = CByte(0)
-        Key(30) = CByte(0)
-        Key(31) = CByte(0)
+        Key(0) = 0
+        Key(1) = 0
+        Key(2) = 0
+        Key(3) = 0
+        Key(4) = 0
+        Key(5) = 0
+        Key(6) = 0
+        Key(7) = 0
+        Key(8) = 0
+        Key(9) = 0
+        Key(10) = 0
+        Key(11) = 0
+        Key(12) = 0
+        Key(13) = 0
+        Key(14) = 0
+        Key(15) = 0
+        Key(16) = 0
+        Key(17) = 0
+        Key(18) = 0
+        Key(19) = 0
+        Key(20) = 0
+        Key(21) = 0
+        Key(22) = 0
+        Key(23) = 0
+        Key(24) = 0
+        Key(25) = 0
+        Key(26) = 0
+        Key(27) = 0
+        Key(28) = 0
+        Key(29) = 0
+        Key(30) = 0
+        Key(31) = 0
 
         Dim md5 As New MD5CryptoServiceProvider
         If Passwort <> Nothing Then
@@ -88,24 +88,24 @@ Public Class AES
     End Function
 
     Private Function GetIV() As Byte()
-        Dim a(15) As Byte
-        a(0) = CType(30, Byte)
-        a(1) = CType(185, Byte)
-        a(2) = CType(3, Byte)
-        a(3) = CType(73, Byte)
-        a(4) = CType(26, Byte)
-        a(5) = CType(247, Byte)
-        a(6) = CType(160, Byte)
-        a(7) = CType(124, Byte)
-        a(8) = CType(211, Byte)
-        a(9) = CType(112, Byte)
-        a(10) = CType(251, Byte)
-        a(11) = CType(250, Byte)
-        a(12) = CType(69, Byte)
-        a(13) = CType(25, Byte)
-        a(14) = CType(132, Byte)
-        a(15) = CType(1, Byte)
-        Return a
+        Dim iv(15) As Byte
+        iv(0) = 30
+        iv(1) = 185
+        iv(2) = 3
+        iv(3) = 73
+        iv(4) = 26
+        iv(5) = 247
+        iv(6) = 160
+        iv(7) = 124
+        iv(8) = 211
+        iv(9) = 112
+        iv(10) = 251
+        iv(11) = 250
+        iv(12) = 69
+        iv(13) = 25
+        iv(14) = 132
+        iv(15) = 1
+        Return iv
     End Function
 
 End Class

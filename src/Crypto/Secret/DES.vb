@@ -41,7 +41,7 @@ Namespace Crypto.Secret
       Dim myIV As Byte() = GetIV()
 
       'Hole Verschlüsselungs-Objekt
-      Dim enc As ICryptoTransform = mDes.CreateEncryptor(GetKey, GetIV)
+      Dim enc As ICryptoTransform = mDes.CreateEncryptor(myK, myIV)
 
       'Rufe Aktion auf.
       MyBase.PerformEncryption(enc, inputFilePath, outputFilePath)

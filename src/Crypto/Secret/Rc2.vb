@@ -40,7 +40,7 @@ Namespace Crypto.Secret
       Dim myK As Byte() = GetKey()
       Dim myIV As Byte() = GetIV()
       'Hole Verschlüsselungs-Objekt
-      Dim rc2e As ICryptoTransform = mRc2.CreateEncryptor(GetKey, GetIV)
+      Dim rc2e As ICryptoTransform = mRc2.CreateEncryptor(myK, myIV)
 
       'Rufe Aktion auf
       MyBase.PerformEncryption(rc2e, inputFilePath, outputFilePath)

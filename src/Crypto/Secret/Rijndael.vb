@@ -44,7 +44,7 @@ Namespace Crypto.Secret
       Dim myIV As Byte() = GetIV()
 
       'Hole Verschlüsselungs-Objekt
-      Dim encryptor As ICryptoTransform = mRijndael.CreateEncryptor(GetKey, GetIV)
+      Dim encryptor As ICryptoTransform = mRijndael.CreateEncryptor(myK, myIV)
       'Rufe Aktion auf
       MyBase.PerformEncryption(encryptor, inputFilePath, outputFilePath)
     End Sub

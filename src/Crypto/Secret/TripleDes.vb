@@ -42,10 +42,8 @@ Namespace Crypto.Secret
       Dim myK As Byte() = GetKey()
       Dim myIV As Byte() = GetIV()
 
-      myK = mTripleDes.Key()
-      myIV = mTripleDes.IV()
       'Hole Verschlüsselungs-Objekt
-      Dim tde As ICryptoTransform = mTripleDes.CreateEncryptor(GetKey, GetIV)
+      Dim tde As ICryptoTransform = mTripleDes.CreateEncryptor(myK, myIV)
       'Rufe Aktion auf
       MyBase.PerformEncryption(tde, inputFilePath, outputFilePath)
     End Sub

@@ -18,7 +18,7 @@ Public MustInherit Class _BaseEncryption
 
         Dim i As Long = 0
         While i < fsIn.Length
-            bytesRead = fsIn.Read(buffer, 0, 1024)
+            bytesRead = fsIn.Read(buffer, 0, buffer.Length)
             csEncrypt.Write(buffer, 0, bytesRead)
             i += bytesRead
         End While
@@ -42,7 +42,7 @@ Public MustInherit Class _BaseEncryption
         FalschesPasswort = False
         Try
             While i < fsIn.Length
-                bytesRead = fsIn.Read(buffer, 0, 1024)
+                bytesRead = fsIn.Read(buffer, 0, buffer.Length)
                 csDecrypt.Write(buffer, 0, bytesRead)
                 i += bytesRead
             End While
